@@ -55,6 +55,11 @@ Public Class Main
         Threading.Thread.Sleep(4000)
         SplashScreen.Dispose()
 
+        ' Under Mono the window is only mapped once Load returns, which this Load does not do
+        ' while the app runs; hiding and showing it again maps it now.
+        Me.Hide()
+        Me.Show()
+
         ' Raising and then dropping TopMost brings the window to the front without leaving it
         ' pinned above others.
         TopMost = True
