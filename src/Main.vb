@@ -82,6 +82,9 @@ Public Class Main
 
         Loop
 
+        ' Under Mono, Show goes on once Load returns and reaches for the handle again when the
+        ' window is not in its normal state, which fails once it was closed while minimised.
+        Me.WindowState = FormWindowState.Normal
 
     End Sub
 
@@ -210,12 +213,15 @@ Public Class Main
             ' cleared and the clock stays hidden.
             WebReq.Timeout = 15000
 
-            Dim WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
+            Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-            Dim str As Stream = WebResp.GetResponseStream()
+                Dim str As Stream = New MemoryStream()
+                WebResp.GetResponseStream().CopyTo(str)
+                str.Position = 0
 
-            'Display the image
-            SkyClk.Image = Image.FromStream(str)
+                'Display the image
+                SkyClk.Image = Image.FromStream(str)
+            End Using
 
             SkyClk.Visible = True
         Catch ex As Exception
@@ -235,12 +241,15 @@ Public Class Main
         WebReq.Timeout = 15000
 
         Try
-            Dim WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
+            Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-            Dim str As Stream = WebResp.GetResponseStream()
+                Dim str As Stream = New MemoryStream()
+                WebResp.GetResponseStream().CopyTo(str)
+                str.Position = 0
 
-            ' Display the image
-            SatMap.Image = Image.FromStream(str)
+                ' Display the image
+                SatMap.Image = Image.FromStream(str)
+            End Using
 
             SatMap.Visible = True
         Catch ex As Exception
@@ -262,12 +271,15 @@ Public Class Main
         WebReq.Timeout = 15000
 
         Try
-            Dim WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
+            Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-            Dim str As Stream = WebResp.GetResponseStream()
+                Dim str As Stream = New MemoryStream()
+                WebResp.GetResponseStream().CopyTo(str)
+                str.Position = 0
 
-            'Display the image
-            SatMap.Image = Image.FromStream(str)
+                'Display the image
+                SatMap.Image = Image.FromStream(str)
+            End Using
 
             SatMap.Visible = True
         Catch ex As Exception
@@ -294,12 +306,15 @@ Public Class Main
 
                 WebReq.Timeout = 15000
 
-                Dim WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
+                Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                Dim str As Stream = WebResp.GetResponseStream()
+                    Dim str As Stream = New MemoryStream()
+                    WebResp.GetResponseStream().CopyTo(str)
+                    str.Position = 0
 
-                'Display the image
-                JetStream.Image = Image.FromStream(str)
+                    'Display the image
+                    JetStream.Image = Image.FromStream(str)
+                End Using
 
             Catch ex As Exception
                 JetStream.Image = Nothing
@@ -317,13 +332,16 @@ Public Class Main
 
                 WebReq.Timeout = 15000
 
-                Dim WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
+                Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                Dim str As Stream = WebResp.GetResponseStream()
+                    Dim str As Stream = New MemoryStream()
+                    WebResp.GetResponseStream().CopyTo(str)
+                    str.Position = 0
 
 
-                'Display the image
-                JetStream.Image = Image.FromStream(str)
+                    'Display the image
+                    JetStream.Image = Image.FromStream(str)
+                End Using
 
             Catch ex As Exception
                 JetStream.Image = Nothing
@@ -349,12 +367,15 @@ Public Class Main
 
             WebReq.Timeout = 15000
 
-            Dim WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
+            Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-            Dim str As Stream = WebResp.GetResponseStream()
+                Dim str As Stream = New MemoryStream()
+                WebResp.GetResponseStream().CopyTo(str)
+                str.Position = 0
 
-            'Display the image
-            Lightning.Image = Image.FromStream(str)
+                'Display the image
+                Lightning.Image = Image.FromStream(str)
+            End Using
 
         Catch ex As Exception
             Lightning.Image = Nothing
@@ -379,14 +400,17 @@ Public Class Main
 
                 WebReq.Timeout = 15000
 
-                Dim WebResp As HttpWebResponse = _
+                Using WebResp As HttpWebResponse = _
                   DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                Dim str As Stream = WebResp.GetResponseStream()
+                    Dim str As Stream = New MemoryStream()
+                    WebResp.GetResponseStream().CopyTo(str)
+                    str.Position = 0
 
 
-                ' Display the image
-                SunAndMoon.SunMoon.Image = Image.FromStream(str)
+                    ' Display the image
+                    SunAndMoon.SunMoon.Image = Image.FromStream(str)
+                End Using
 
             Catch ex As Exception
                 SunAndMoon.SunMoon.Image = Nothing
@@ -414,14 +438,17 @@ Public Class Main
 
                 WebReq.Timeout = 15000
 
-                Dim WebResp As HttpWebResponse = _
+                Using WebResp As HttpWebResponse = _
                   DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                Dim str As Stream = WebResp.GetResponseStream()
+                    Dim str As Stream = New MemoryStream()
+                    WebResp.GetResponseStream().CopyTo(str)
+                    str.Position = 0
 
 
-                'Display the image
-                SunAndMoon.SunMoon.Image = Image.FromStream(str)
+                    'Display the image
+                    SunAndMoon.SunMoon.Image = Image.FromStream(str)
+                End Using
 
             Catch ex As Exception
                 SunAndMoon.SunMoon.Image = Nothing
@@ -577,13 +604,17 @@ Public Class Main
         My.Settings.WxNinjaW = Me.Width
         My.Settings.WxNinjaH = Me.Height
 
-        My.Settings.ForecastVisible = Forecast.Visible
+        If Me.WindowState <> FormWindowState.Minimized Then
+            My.Settings.ForecastVisible = Forecast.Visible
+        End If
         My.Settings.ForecastX = Forecast.Location.X
         My.Settings.ForecastY = Forecast.Location.Y
         My.Settings.ForecastW = Forecast.Width
         My.Settings.ForecastH = Forecast.Height
 
-        My.Settings.SunAndMoonVisible = SunAndMoon.Visible
+        If Me.WindowState <> FormWindowState.Minimized Then
+            My.Settings.SunAndMoonVisible = SunAndMoon.Visible
+        End If
         My.Settings.SunAndMoonX = SunAndMoon.Location.X
         My.Settings.SunAndMoonY = SunAndMoon.Location.Y
         My.Settings.SunAndMoonW = SunAndMoon.Width

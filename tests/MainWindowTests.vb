@@ -99,13 +99,8 @@ Public Class MainWindowTests
         Closed.Stop()
 
         RunMain(Sub(Window)
-                    ' Customize's OK reloads every panel, now with no server that answers.
-                    WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", ClosedPort)
-                    WhenShown(My.Forms.Customize, Function()
-                                                      My.Forms.Customize.OK_Button.PerformClick()
-                                                      Return True
-                                                  End Function)
-                    Window.CustomizeToolStripMenuItem.PerformClick()
+                    ' Every panel reloads, now with no server that answers.
+                    ReloadThrough(Window, ClosedPort)
 
                     For Each Panel As PictureBox In {Window.SkyClk, Window.SatMap, Window.JetStream, Window.Lightning}
                         Assert.Null(Panel.Image)
@@ -115,6 +110,55 @@ Public Class MainWindowTests
                     Assert.True(Window.JetStream.Visible)
                     Assert.True(Window.Lightning.Visible)
                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EachDownloadGivesBackItsConnectionForTheNext()
+        ' Web servers keep a connection open for further requests, and two connections at most go
+        ' to one server, so the third reload finds none free unless each download gave its own back.
+        Dim Server As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        Server.Start()
+        Dim Accept As New Threading.Thread(Sub()
+                                               Do
+                                                   Dim Answer As New Threading.Thread(AddressOf AnswerWithASmallImage)
+                                                   Answer.IsBackground = True
+                                                   Answer.Start(Server.AcceptTcpClient())
+                                               Loop
+                                           End Sub)
+        Accept.IsBackground = True
+        Accept.Start()
+
+        RunMain(Sub(Window)
+                    For Reload As Integer = 1 To 3
+                        ReloadThrough(Window, DirectCast(Server.LocalEndpoint, IPEndPoint).Port)
+                    Next
+
+                    For Each Panel As PictureBox In {Window.SkyClk, Window.SatMap, Window.JetStream, Window.Lightning, My.Forms.SunAndMoon.SunMoon}
+                        Assert.NotNull(Panel.Image)
+                    Next
+                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Answers each request on the connection with the same small image, which arrives whole with
+    ''' its headers, and keeps the connection open for the next.
+    ''' </summary>
+    Private Shared Sub AnswerWithASmallImage(ByVal Connection As Object)
+        Dim Picture As New MemoryStream()
+        Using Small As New Bitmap(8, 8)
+            Small.Save(Picture, Imaging.ImageFormat.Png)
+        End Using
+        Dim Answer() As Byte = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: " & Picture.Length & vbCrLf & vbCrLf).Concat(Picture.ToArray()).ToArray()
+        Try
+            Using Client As Sockets.TcpClient = DirectCast(Connection, Sockets.TcpClient), Stream As Stream = Client.GetStream(), Reader As New StreamReader(Stream)
+                Do While Reader.ReadLine() IsNot Nothing
+                    Do While Reader.ReadLine() <> ""
+                    Loop
+                    Stream.Write(Answer, 0, Answer.Length)
+                Loop
+            End Using
+        Catch ex As IOException
+        End Try
     End Sub
 
     <Fact>
@@ -148,7 +192,14 @@ Public Class MainWindowTests
                     PumpUntil(Function() Window.WindowState = FormWindowState.Normal)
                     Assert.False(My.Forms.SunAndMoon.Visible)
                     Assert.True(My.Forms.Forecast.Visible)
+
+                    ' Closed while minimised, the saved choices stay.
+                    Window.WindowState = FormWindowState.Minimized
+                    PumpUntil(Function() Window.WindowState = FormWindowState.Minimized)
                 End Sub)
+        My.Settings.Reload()
+        Assert.False(My.Settings.SunAndMoonVisible)
+        Assert.True(My.Settings.ForecastVisible)
     End Sub
 
 End Class

@@ -77,6 +77,16 @@ Public MustInherit Class Runner
         Poll.Start()
     End Sub
 
+    ''' <summary>Sends the downloads to Port and reloads every panel with Customize's OK.</summary>
+    Friend Shared Sub ReloadThrough(ByVal Window As Main, ByVal Port As Integer)
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", Port)
+        WhenShown(My.Forms.Customize, Function()
+                                          My.Forms.Customize.OK_Button.PerformClick()
+                                          Return True
+                                      End Function)
+        Window.CustomizeToolStripMenuItem.PerformClick()
+    End Sub
+
     ''' <summary>
     ''' Handles window events until Done answers True, for at most five seconds: the window
     ''' manager minimises and restores a window in its own time.
