@@ -3,7 +3,7 @@ Public Class Customize
     ''' <summary>
     ''' Saved settings replace the designer's sample values; an empty setting shows an empty box.
     ''' </summary>
-    Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Customize_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         MyCity.Text = My.Settings.MyCity
         MyState.Text = My.Settings.MyState
@@ -34,7 +34,7 @@ Public Class Customize
         Me.Close()
     End Sub
 
-    Private Sub Cancel_Button_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
 
         ' Cancel stores nothing, so the settings keep their previous values.
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel

@@ -6,7 +6,7 @@ Imports System.Net
 Public Class Main
 
     Public Shared Event ApplicationExit As EventHandler
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ShowWx()
 
