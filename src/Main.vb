@@ -35,7 +35,7 @@ Public Class Main
 
         ' Width and height are clamped by the fixed MinimumSize and MaximumSize, so only the saved
         ' position really takes effect.
-        Me.DesktopBounds() = New Rectangle(My.MySettings.Default.WxNinjaX, My.MySettings.Default.WxNinjaY, My.MySettings.Default.WxNinjaW, My.MySettings.Default.WxNinjaH)
+        Me.DesktopBounds = New Rectangle(My.MySettings.Default.WxNinjaX, My.MySettings.Default.WxNinjaY, My.MySettings.Default.WxNinjaW, My.MySettings.Default.WxNinjaH)
 
         SplashScreen.Version.Text = "Version " & Version
         SplashScreen.Compliments.Visible = True
@@ -142,7 +142,7 @@ Public Class Main
         ' Rounds up to the next quarter hour and drops the seconds. At 10:07 this gives 10:00 + (7
         ' + 15 - 7) = 10:15. At 10:15 it gives 10:30, and at 10:59 it gives 11:00, because
         ' AddMinutes carries the overflow into the next hour or day.
-        NextUpdate = CDate(Today.AddHours(Now.Hour)).AddMinutes(Now.Minute + 15 - Now.Minute Mod 15)
+        NextUpdate = Today.AddHours(Now.Hour).AddMinutes(Now.Minute + 15 - Now.Minute Mod 15)
 
         Me.Text = "Weather Ninja - Next Update " & NextUpdate.ToString("f")
 
@@ -205,7 +205,7 @@ Public Class Main
             ' Set weblink to cleardarksky
             Dim WebLink As String = "http://www.cleardarksky.com/csk/getcsk.php?id=" & My.Settings.SkyClk
 
-            ' Creata objects used for the image download
+            ' Create objects used for the image download
             Dim WebReq As HttpWebRequest = _
               DirectCast(HttpWebRequest.Create(WebLink), HttpWebRequest)
 
@@ -420,14 +420,11 @@ Public Class Main
         Else
 
             ' Each pass of this loop turns one space into an underscore. The Mid statement writes
-            ' into y in place. A city with no spaces skips the loop.
-            Dim x As Object = My.Settings.MyCity
+            ' into x in place. A city with no spaces skips the loop.
+            Dim x As String = My.Settings.MyCity
 
-            Do While InStr(CStr(x), " ") > 0
-                Dim y As String
-                y = x
-                Mid(y, InStr(CStr(x), " "), 1) = "_"
-                x = y
+            Do While InStr(x, " ") > 0
+                Mid(x, InStr(x, " "), 1) = "_"
             Loop
 
             Try
