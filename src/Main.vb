@@ -197,6 +197,18 @@ Public Class Main
 
     End Sub
 
+    ''' <summary>
+    ''' Copies a download into memory, so its response can be closed and its connection used again.
+    ''' An image made from the copy may go on reading it: GDI+ reads an animated GIF's frames for
+    ''' the life of the image.
+    ''' </summary>
+    Private Shared Function InMemory(ByVal Download As Stream) As Stream
+        Dim Copy As New MemoryStream()
+        Download.CopyTo(Copy)
+        Copy.Position = 0
+        Return Copy
+    End Function
+
     Private Sub LoadSkyClock()
 
         SkyClk.Visible = False
@@ -215,9 +227,7 @@ Public Class Main
 
             Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                Dim str As Stream = New MemoryStream()
-                WebResp.GetResponseStream().CopyTo(str)
-                str.Position = 0
+                Dim str As Stream = InMemory(WebResp.GetResponseStream())
 
                 'Display the image
                 SkyClk.Image = Image.FromStream(str)
@@ -243,9 +253,7 @@ Public Class Main
         Try
             Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                Dim str As Stream = New MemoryStream()
-                WebResp.GetResponseStream().CopyTo(str)
-                str.Position = 0
+                Dim str As Stream = InMemory(WebResp.GetResponseStream())
 
                 ' Display the image
                 SatMap.Image = Image.FromStream(str)
@@ -273,9 +281,7 @@ Public Class Main
         Try
             Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                Dim str As Stream = New MemoryStream()
-                WebResp.GetResponseStream().CopyTo(str)
-                str.Position = 0
+                Dim str As Stream = InMemory(WebResp.GetResponseStream())
 
                 'Display the image
                 SatMap.Image = Image.FromStream(str)
@@ -308,9 +314,7 @@ Public Class Main
 
                 Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                    Dim str As Stream = New MemoryStream()
-                    WebResp.GetResponseStream().CopyTo(str)
-                    str.Position = 0
+                    Dim str As Stream = InMemory(WebResp.GetResponseStream())
 
                     'Display the image
                     JetStream.Image = Image.FromStream(str)
@@ -334,9 +338,7 @@ Public Class Main
 
                 Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                    Dim str As Stream = New MemoryStream()
-                    WebResp.GetResponseStream().CopyTo(str)
-                    str.Position = 0
+                    Dim str As Stream = InMemory(WebResp.GetResponseStream())
 
 
                     'Display the image
@@ -369,9 +371,7 @@ Public Class Main
 
             Using WebResp As HttpWebResponse = DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                Dim str As Stream = New MemoryStream()
-                WebResp.GetResponseStream().CopyTo(str)
-                str.Position = 0
+                Dim str As Stream = InMemory(WebResp.GetResponseStream())
 
                 'Display the image
                 Lightning.Image = Image.FromStream(str)
@@ -403,9 +403,7 @@ Public Class Main
                 Using WebResp As HttpWebResponse = _
                   DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                    Dim str As Stream = New MemoryStream()
-                    WebResp.GetResponseStream().CopyTo(str)
-                    str.Position = 0
+                    Dim str As Stream = InMemory(WebResp.GetResponseStream())
 
 
                     ' Display the image
@@ -438,9 +436,7 @@ Public Class Main
                 Using WebResp As HttpWebResponse = _
                   DirectCast(WebReq.GetResponse(), HttpWebResponse)
 
-                    Dim str As Stream = New MemoryStream()
-                    WebResp.GetResponseStream().CopyTo(str)
-                    str.Position = 0
+                    Dim str As Stream = InMemory(WebResp.GetResponseStream())
 
 
                     'Display the image
